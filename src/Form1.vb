@@ -1,0 +1,13 @@
+Public Class Form1
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' TabString writes numbers in GCI, and Val reads them back with "." as the decimal point.
+        GCI = Globalization.CultureInfo.InvariantCulture
+        Load_INI()
+        EventsAreEnabled = True
+    End Sub
+    Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        Save_INI()
+    End Sub
+
+End Class

@@ -9,5 +9,10 @@ Public Class Form1
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Save_INI()
     End Sub
+    Private Sub btn_Help_Click(sender As Object, e As EventArgs) Handles btn_Help.Click
+        Form2.Owner = Me
+        Form2.Show()
+        LimitFormPosition_CompletelyVisible(Form2)
+    End Sub
 
 End Class

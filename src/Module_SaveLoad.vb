@@ -10,8 +10,8 @@ Module Module_SaveLoad
 
     Friend GCI As CultureInfo
     ''' <summary>
-    ''' Only ever grows: each call unions every screen's working area into it, and nothing resets
-    ''' it.
+    ''' The union of every screen's working area, made afresh on each call from the screens there are
+    ''' now.
     ''' </summary>
     Private SB As Rectangle
 
@@ -33,6 +33,7 @@ Module Module_SaveLoad
     End Sub
     ' prende le dimensioni massime dello schermo
     Private Sub GetMaxScreenBounds()
+        SB = Screen.PrimaryScreen.WorkingArea
         For Each Scrn As Screen In Screen.AllScreens
             SB = Rectangle.Union(SB, Scrn.WorkingArea)
         Next

@@ -14,5 +14,8 @@ Public Class Form1
         Form2.Show()
         LimitFormPosition_CompletelyVisible(Form2)
     End Sub
+    Private Sub btn_IE11_Click(sender As Object, e As EventArgs) Handles btn_IE11.Click
+        Set_Registry_To_Use_InternetExplorer11()
+    End Sub
 
 End Class

@@ -7,6 +7,7 @@ Module Module_SaveLoad
 
     Friend EventsAreEnabled As Boolean
     Friend ProgramFile_PathAndName As String
+    Friend ProgramChanged As Boolean
 
     Friend GCI As CultureInfo
     ''' <summary>
@@ -234,7 +235,7 @@ Module Module_SaveLoad
     ' =============================================================================
     ' =============================================================================
     Friend Sub SaveProgram_IfChanged()
-
+        If ProgramChanged Then Save_Program(ProgramFile_PathAndName)
     End Sub
 
     Friend Sub Save_Program(Optional fileName As String = "")
@@ -243,6 +244,16 @@ Module Module_SaveLoad
         My.Computer.FileSystem.CreateDirectory(Application.StartupPath & "\Programs")
 
         Try
+            Using f As StreamWriter = File.CreateText(fileName)
+                f.WriteLine(" Program")
+                f.WriteLine("===========================================")
+                f.WriteLine(TabString("Speed", Form1.tkbar_Speed.Value))
+                f.WriteLine(TabString("Zoom", Form1.tkbar_Zoom.Value))
+                f.WriteLine(TabString("Transparency", Form1.tkbar_Transparency.Value))
+                f.WriteLine(TabString("MapHsize", Form1.txt_MapHsize.Text))
+            End Using
+            ProgramFile_PathAndName = fileName
+            ProgramChanged = False
         Catch : End Try
 
     End Sub

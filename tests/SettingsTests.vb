@@ -5,6 +5,8 @@ Public Class SettingsTests
     ''' <summary>A new main window, reached as the program's own code reaches it, shown so that its Load has run.</summary>
     Friend Shared Function NewMainWindow() As Form1
         TalmeRa.My.Forms.Form1 = Nothing
+        ' As at a new start of the program: nothing loaded yet, nothing changed.
+        EventsAreEnabled = False : ProgramChanged = False
         Dim f As Form1 = TalmeRa.My.Forms.Form1
         f.Show()
         Return f

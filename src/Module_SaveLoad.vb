@@ -18,7 +18,7 @@ Module Module_SaveLoad
 
 
     ' =========================================================================
-    '   GET AND ENSURE WINDOW MED_SIZE WINDOW UP AND STAY INSIDE SCREEN
+    '   KEEP WINDOWS INSIDE THE SCREEN
     ' =========================================================================
     ' limita posizione della finestra alle dimensioni dello schermo
     Friend Sub LimitFormPosition(f As Form)
@@ -94,7 +94,7 @@ Module Module_SaveLoad
     End Function
 
     ' =============================================================================
-    '  SAVE AND LOAD postazione U P
+    '  SAVE AND LOAD SETTINGS
     ' =============================================================================
 
     ' -----------------------------------------------------------------------------

@@ -173,11 +173,7 @@ Module Module_SaveLoad
             f.WriteLine(TabString("GroupBox2_Height", Form1.GroupBox2.Height))
             f.WriteLine(TabString("GroupBox3_Height", Form1.GroupBox3.Height))
 
-            f.WriteLine(TabString("Speed", Form1.tkbar_Speed.Value))
-            f.WriteLine(TabString("Zoom", Form1.tkbar_Zoom.Value))
-            f.WriteLine(TabString("Transparency", Form1.tkbar_Transparency.Value))
-
-            f.WriteLine(TabString("MapHsize", Form1.txt_MapHsize.Text))
+            Write_ProgramValues(f)
 
         Catch
         End Try
@@ -247,15 +243,20 @@ Module Module_SaveLoad
             Using f As StreamWriter = File.CreateText(fileName)
                 f.WriteLine(" Program")
                 f.WriteLine("===========================================")
-                f.WriteLine(TabString("Speed", Form1.tkbar_Speed.Value))
-                f.WriteLine(TabString("Zoom", Form1.tkbar_Zoom.Value))
-                f.WriteLine(TabString("Transparency", Form1.tkbar_Transparency.Value))
-                f.WriteLine(TabString("MapHsize", Form1.txt_MapHsize.Text))
+                Write_ProgramValues(f)
             End Using
             ProgramFile_PathAndName = fileName
             ProgramChanged = False
         Catch : End Try
 
+    End Sub
+    ' The program's values, which both the INI file and the program file hold.
+    Private Sub Write_ProgramValues(f As StreamWriter)
+        f.WriteLine(TabString("Speed", Form1.tkbar_Speed.Value))
+        f.WriteLine(TabString("Zoom", Form1.tkbar_Zoom.Value))
+        f.WriteLine(TabString("Transparency", Form1.tkbar_Transparency.Value))
+
+        f.WriteLine(TabString("MapHsize", Form1.txt_MapHsize.Text))
     End Sub
 
 End Module
